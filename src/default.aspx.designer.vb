@@ -6,69 +6,6 @@ Namespace ASP
 Partial Public Class admin_auditing_default_aspx
     Inherits Global.admin_auditing_default
 
-    '''<summary>
-    '''RadGrid1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents RadGrid1 As Global.Telerik.Web.UI.RadGrid
-
-    '''<summary>
-    '''ExportButton control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents ExportButton As Global.System.Web.UI.WebControls.LinkButton
-
-    '''<summary>
-    '''PurgeButton control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents PurgeButton As Global.System.Web.UI.WebControls.LinkButton
-
-    '''<summary>
-    '''GridActionsComboBox control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents GridActionsComboBox As Global.Telerik.Web.UI.RadComboBox
-
-    '''<summary>
-    '''GridActions control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents GridActions As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''RadAjaxLoadingPanel1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents RadAjaxLoadingPanel1 As Global.Telerik.Web.UI.RadAjaxLoadingPanel
-
-    '''<summary>
-    '''MainPanel control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents MainPanel As Global.Telerik.Web.UI.RadAjaxPanel
-
     <DebuggerNonUserCode>
     Private Function __BuildControl__control207() As Global.Telerik.Web.UI.GridTemplateColumn
         Dim column As New Global.Telerik.Web.UI.GridTemplateColumn()
@@ -517,5 +454,244 @@ Partial Public Class admin_auditing_default_aspx
         Me.__PageInspector_SetTraceData(New Object() {panel, Nothing, 9216, 38574, False})
         Return panel
     End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control26() As LiteralControl
+        Return New LiteralControl("<table class=""filters"">" & vbCrLf & "<tr><td colspan=""2"">")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control27() As LiteralControl
+        Return New LiteralControl(" <b>Audit Records</b></td></tr>" & vbCrLf & "<tr><td>Platform:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control35() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Instance:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control40() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Data:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control44() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Maximum Records:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control45() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control46() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Password List:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control47() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Activity Type:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control162() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Site:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control163() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>Begin Date:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control165() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td>End Date:</td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control167() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "<tr><td></td><td>")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control169() As LiteralControl
+        Return New LiteralControl("</td></tr>" & vbCrLf & "</table>" & vbCrLf & "<div class=""gridPanel"">" & vbCrLf & "<div>" & vbCrLf & "")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlImage2() As Image
+        Image2 = New Image With {.ID = "Image2", .ImageUrl = "/images/black-audit-16.png", .AlternateText = "Audit"}
+        Return Image2
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlPlatform() As RadioButtonList
+        Platform = New RadioButtonList With {.ID = "Platform", .RepeatDirection = RepeatDirection.Horizontal}
+        Return Platform
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlInstance() As RadioButtonList
+        Instance = New RadioButtonList With {.ID = "Instance", .RepeatDirection = RepeatDirection.Horizontal}
+        Return Instance
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlArchivedData() As RadioButtonList
+        ArchivedData = New RadioButtonList With {.ID = "ArchivedData", .RepeatDirection = RepeatDirection.Horizontal}
+        ArchivedData.Items.Add(New ListItem("Live", "0") With {.Selected = True})
+        ArchivedData.Items.Add(New ListItem("Archived", "1"))
+        Return ArchivedData
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlMaximumRecords() As TextBox
+        MaximumRecords = New TextBox With {.ID = "MaximumRecords", .Text = "1000", .Width = Unit.Pixel(60)}
+        Return MaximumRecords
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlImg1() As ImageButton
+        Img1 = New ImageButton With {.ID = "Img1", .ImageUrl = "/images/black-info-16.png", .ToolTip = "Leave empty to show all records", .OnClientClick = "return false;"}
+        Return Img1
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlPasswordListComboBox() As RadComboBox
+        PasswordListComboBox = New RadComboBox With {.ID = "PasswordListComboBox", .Skin = "Metro", .Width = Unit.Pixel(200)}
+        Return PasswordListComboBox
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlActivityTypeComboBox() As RadComboBox
+        ActivityTypeComboBox = New RadComboBox With {.ID = "ActivityTypeComboBox", .Skin = "Metro", .Width = Unit.Pixel(200)}
+        Return ActivityTypeComboBox
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlSites() As RadComboBox
+        Sites = New RadComboBox With {.ID = "Sites", .Skin = "Metro", .Width = Unit.Pixel(200)}
+        Return Sites
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlBeginDatePicker() As RadDatePicker
+        BeginDatePicker = New RadDatePicker With {.ID = "BeginDatePicker", .Skin = "Metro"}
+        Return BeginDatePicker
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlEndDatePicker() As RadDatePicker
+        EndDatePicker = New RadDatePicker With {.ID = "EndDatePicker", .Skin = "Metro"}
+        Return EndDatePicker
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControlSearchButton() As LinkButton
+        SearchButton = New LinkButton With {.ID = "SearchButton", .Text = "Search", .CssClass = "stLink"}
+        Return SearchButton
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control172() As GridDateTimeColumn
+        Return New GridDateTimeColumn With {.DataField = "AuditDate", .UniqueName = "AuditDate", .SortExpression = "AuditDate", .HeaderText = "Date", .DataType = GetType(Date), .DataFormatString = "{0:yyyy-MM-dd HH:mm:ss}", .AutoPostBackOnFilter = True, .CurrentFilterFunction = GridKnownFunction.Contains}
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control173() As GridTemplateColumn
+        Return __BuildColumn("Platform", "Platform")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control177() As GridTemplateColumn
+        Return __BuildColumn("Instance", "Instance")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control181() As GridTemplateColumn
+        Return __BuildColumn("UserName", "User")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control185() As GridTemplateColumn
+        Return __BuildColumn("PasswordList", "Password List")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control189() As GridTemplateColumn
+        Return __BuildColumn("Title", "Title")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control193() As GridTemplateColumn
+        Return __BuildColumn("ActivityType", "Activity Type")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control199() As GridTemplateColumn
+        Return __BuildColumn("Site", "Site")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildControl__control203() As GridTemplateColumn
+        Return __BuildColumn("IPAddress", "IP Address")
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Function __BuildColumn(ByVal field As String, ByVal header As String) As GridTemplateColumn
+        Dim column As New GridTemplateColumn With {.DataField = field, .UniqueName = field, .SortExpression = field, .HeaderText = header, .DataType = GetType(String), .AutoPostBackOnFilter = True, .CurrentFilterFunction = GridKnownFunction.Contains}
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(Sub(container) __BuildItem(container, field), Nothing)
+        Return column
+    End Function
+
+    <DebuggerNonUserCode>
+    Private Sub __BuildControl__control208(ByVal __ctrl As Control)
+        __BuildItem(__ctrl, "Description")
+    End Sub
+
+    ' <%# Eval(field) %>, encoded.
+    <DebuggerNonUserCode>
+    Private Sub __BuildItem(ByVal __ctrl As Control, ByVal field As String)
+        Dim text As New Literal With {.Mode = LiteralMode.Encode}
+        AddHandler text.DataBinding, Sub() text.Text = Convert.ToString(DataBinder.Eval(CType(text.BindingContainer, IDataItemContainer).DataItem, field))
+        CType(__ctrl, IParserAccessor).AddParsedSubObject(text)
+    End Sub
+
+    <DebuggerNonUserCode>
+    Private Sub __BuildControl__control219(ByVal __ctrl As TableItemStyle)
+        __ctrl.Wrap = True
+    End Sub
+
+    <DebuggerNonUserCode>
+    Private Sub __PageInspector_SetTraceData(ByVal traceData As Object())
+    End Sub
+
+    ' AutoEventWireup="false": the handlers are joined by their Handles clauses.
+    Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    <DebuggerNonUserCode>
+    Protected Overrides Sub FrameworkInitialize()
+        MyBase.FrameworkInitialize()
+        __BuildControlTree(Me)
+    End Sub
+
+    <DebuggerNonUserCode>
+    Private Sub __BuildControlTree(ByVal __ctrl As admin_auditing_default_aspx)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New LiteralControl("<!DOCTYPE html>" & vbCrLf & "<html><head><title>Audit Records</title>" & vbCrLf & "<script type=""text/javascript"">" & vbCrLf &
+            "function ShowReportLoading() { var p = document.getElementById('RadAjaxLoadingPanel1'); p.style.display = ''; setTimeout(function () { p.style.display = 'none'; }, 3000); return true; }" & vbCrLf &
+            "function GridActionsIndexChanging(sender, args) { var v = sender.value; if (v != 'Save' && !confirm('Reset the grid to ' + (v == '0' ? 'all' : v) + ' records?')) args.set_cancel(true); }" & vbCrLf &
+            "</script></head>" & vbCrLf & "<body>" & vbCrLf))
+        Dim form As New HtmlForm With {.ID = "form1"}
+        CType(form, IParserAccessor).AddParsedSubObject(__BuildControlMainPanel())
+        parser.AddParsedSubObject(form)
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body></html>"))
+    End Sub
 End Class
 End Namespace

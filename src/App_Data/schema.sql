@@ -1,0 +1,2 @@
+CREATE TABLE AuditRecords (AuditDate DATETIME NOT NULL, Platform TEXT, Instance TEXT, UserName TEXT, PasswordList TEXT, Title TEXT, ActivityType TEXT, Site TEXT, IPAddress TEXT, Description TEXT);
+CREATE TABLE AuditRecordsArchive (AuditDate DATETIME NOT NULL, Platform TEXT, Instance TEXT, UserName TEXT, PasswordList TEXT, Title TEXT, ActivityType TEXT, Site TEXT, IPAddress TEXT, Description TEXT);
