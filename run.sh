@@ -12,5 +12,5 @@ fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 > hos
 nginx -c "$PWD/host/nginx.conf" -p "$PWD/host/" &
 trap 'kill $(jobs -p) 2>/dev/null' EXIT
 URL=http://127.0.0.1:8080/admin/auditing/default.aspx
-for i in $(seq 60); do curl -s -o /dev/null "$URL" && break; sleep 1; done
+for i in $(seq 60); do curl -sf -o /dev/null "$URL" && break; sleep 1; done
 if [ "$1" = test ]; then mono tests/bin/Tests.exe "$URL" src/App_Data/audit.db; else echo "Serving $URL"; wait; fi
