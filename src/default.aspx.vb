@@ -85,8 +85,9 @@ Partial Public Class admin_auditing_default
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         If IsPostBack Then Return
+        Dim lists = Filters()
         For i = 0 To FilterColumns.Length - 1
-            Fill(Filters()(i), FilterColumns(i))
+            Fill(lists(i), FilterColumns(i))
         Next
         Dim layout = Request.Cookies("AuditGridLayout")
         If layout Is Nothing Then Return
@@ -130,10 +131,11 @@ Partial Public Class admin_auditing_default
     ' " FROM … WHERE … ORDER BY … LIMIT …" of the filter panel's search, its values as parameters of the command.
     Private Function Search(ByVal query As SqliteCommand) As String
         Dim sql = " FROM " & Table() & " WHERE 1 = 1"
+        Dim lists = Filters()
         For i = 0 To FilterColumns.Length - 1
-            If Filters()(i).SelectedValue <> "" Then
+            If lists(i).SelectedValue <> "" Then
                 sql &= " AND " & FilterColumns(i) & " = @" & FilterColumns(i)
-                query.Parameters.AddWithValue("@" & FilterColumns(i), Filters()(i).SelectedValue)
+                query.Parameters.AddWithValue("@" & FilterColumns(i), lists(i).SelectedValue)
             End If
         Next
         If BeginDatePicker.SelectedDate.HasValue Then
