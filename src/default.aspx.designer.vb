@@ -115,21 +115,18 @@ Partial Public Class admin_auditing_default_aspx
         __BuildControl__control220(grid.GroupingSettings)
         __BuildControl__control221(grid.ClientSettings)
         __BuildControl__control224(grid.FilterMenu)
-        Me.__PageInspector_SetTraceData(New Object() {grid, Nothing, 37948, 7796, False})
         Return grid
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control226() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                        <div style=""margin-top: 8px;"">" & vbCrLf & "                            ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 45744, 86, True})
         Return literal
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control227() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl("Export to Excel")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 45966, 15, True})
         Return literal
     End Function
 
@@ -145,21 +142,18 @@ Partial Public Class admin_auditing_default_aspx
         Dim literal As Global.System.Web.UI.LiteralControl = __BuildControl__control227()
         Dim parser As Global.System.Web.UI.IParserAccessor = button
         parser.AddParsedSubObject(literal)
-        Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 45830, 168, False})
         Return button
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control228() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl("&nbsp;|&nbsp;" & vbCrLf & "                            ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 45998, 43, True})
         Return literal
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control229() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl("Purge Audit Records")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 46132, 19, True})
         Return literal
     End Function
 
@@ -174,21 +168,18 @@ Partial Public Class admin_auditing_default_aspx
         Dim literal As Global.System.Web.UI.LiteralControl = __BuildControl__control229()
         Dim parser As Global.System.Web.UI.IParserAccessor = button
         parser.AddParsedSubObject(literal)
-        Me.__PageInspector_SetTraceData(New Object() {button, Nothing, 46041, 127, False})
         Return button
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control230() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "    ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 46168, 6, True})
         Return literal
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control231() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "        ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 46236, 10, True})
         Return literal
     End Function
 
@@ -198,7 +189,6 @@ Partial Public Class admin_auditing_default_aspx
         item.ApplyStyleSheetSkin(Me)
         item.Text = "Grid Layout Actions..."
         item.Font.Italic = True
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 46450, 76, False})
         Return item
     End Function
 
@@ -209,7 +199,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Save Grid Layout"
         item.Value = "Save"
         item.ImageUrl = "/images/black-save-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 46544, 101, False})
         Return item
     End Function
 
@@ -220,7 +209,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to 10 Records"
         item.Value = "10"
         item.ImageUrl = "/images/black-bars-10-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 46663, 105, False})
         Return item
     End Function
 
@@ -231,7 +219,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to 20 Records"
         item.Value = "20"
         item.ImageUrl = "/images/black-bars-20-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 46786, 105, False})
         Return item
     End Function
 
@@ -242,7 +229,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to 30 Records"
         item.Value = "30"
         item.ImageUrl = "/images/black-bars-30-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 46909, 105, False})
         Return item
     End Function
 
@@ -253,7 +239,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to 40 Records"
         item.Value = "40"
         item.ImageUrl = "/images/black-bars-40-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 47032, 105, False})
         Return item
     End Function
 
@@ -264,7 +249,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to 50 Records"
         item.Value = "50"
         item.ImageUrl = "/images/black-bars-50-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 47155, 105, False})
         Return item
     End Function
 
@@ -275,7 +259,6 @@ Partial Public Class admin_auditing_default_aspx
         item.Text = "Reset to All Records"
         item.Value = "0"
         item.ImageUrl = "/images/black-bars-all-16.png"
-        Me.__PageInspector_SetTraceData(New Object() {item, Nothing, 47278, 106, False})
         Return item
     End Function
 
@@ -310,14 +293,12 @@ Partial Public Class admin_auditing_default_aspx
         comboBox.AutoPostBack = True
         comboBox.OnClientSelectedIndexChanging = "GridActionsIndexChanging"
         __BuildControl__control232(comboBox.Items)
-        Me.__PageInspector_SetTraceData(New Object() {comboBox, Nothing, 46246, 1192, False})
         Return comboBox
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control241() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "    ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 47438, 6, True})
         Return literal
     End Function
 
@@ -336,14 +317,12 @@ Partial Public Class admin_auditing_default_aspx
         parser.AddParsedSubObject(comboBox)
         trailingLiteral = __BuildControl__control241()
         parser.AddParsedSubObject(trailingLiteral)
-        Me.__PageInspector_SetTraceData(New Object() {container, Nothing, 46174, 1276, False})
         Return container
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control242() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "                        </div>" & vbCrLf & vbCrLf & "                    </div>" & vbCrLf & "                </div>" & vbCrLf & "                ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 47450, 104, True})
         Return literal
     End Function
 
@@ -358,14 +337,12 @@ Partial Public Class admin_auditing_default_aspx
         panel.Skin = "Metro"
         panel.EnableSkinTransparency = True
         panel.BackgroundTransparency = 100
-        Me.__PageInspector_SetTraceData(New Object() {panel, Nothing, 47554, 199, False})
         Return panel
     End Function
 
     <DebuggerNonUserCode>
     Private Function __BuildControl__control243() As Global.System.Web.UI.LiteralControl
         Dim literal As New Global.System.Web.UI.LiteralControl(vbCrLf & "            ")
-        Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 47753, 14, True})
         Return literal
     End Function
 
@@ -451,7 +428,6 @@ Partial Public Class admin_auditing_default_aspx
         Dim literal243 As Global.System.Web.UI.LiteralControl = __BuildControl__control243()
         parser.AddParsedSubObject(literal243)
 
-        Me.__PageInspector_SetTraceData(New Object() {panel, Nothing, 9216, 38574, False})
         Return panel
     End Function
 
@@ -662,10 +638,6 @@ Partial Public Class admin_auditing_default_aspx
     <DebuggerNonUserCode>
     Private Sub __BuildControl__control219(ByVal __ctrl As TableItemStyle)
         __ctrl.Wrap = True
-    End Sub
-
-    <DebuggerNonUserCode>
-    Private Sub __PageInspector_SetTraceData(ByVal traceData As Object())
     End Sub
 
     ' AutoEventWireup="false": the handlers are joined by their Handles clauses.
