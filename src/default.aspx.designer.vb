@@ -309,13 +309,11 @@ Partial Public Class admin_auditing_default_aspx
         container.ID = "GridActions"
         CType(container, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "display: inline;")
         Dim leadingLiteral As Global.System.Web.UI.LiteralControl = __BuildControl__control231()
-        Dim comboBox As Global.Telerik.Web.UI.RadComboBox
-        Dim trailingLiteral As Global.System.Web.UI.LiteralControl
         Dim parser As Global.System.Web.UI.IParserAccessor = container
         parser.AddParsedSubObject(leadingLiteral)
-        comboBox = __BuildControlGridActionsComboBox()
+        Dim comboBox As Global.Telerik.Web.UI.RadComboBox = __BuildControlGridActionsComboBox()
         parser.AddParsedSubObject(comboBox)
-        trailingLiteral = __BuildControl__control241()
+        Dim trailingLiteral As Global.System.Web.UI.LiteralControl = __BuildControl__control241()
         parser.AddParsedSubObject(trailingLiteral)
         Return container
     End Function
